@@ -108,7 +108,7 @@ Partial Class FrmPop
         Me.Name = "FrmPop"
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "FrmPop"
         Me.TopMost = True
         Me.TransparencyKey = System.Drawing.Color.Red
