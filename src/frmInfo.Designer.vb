@@ -29,7 +29,7 @@ Partial Class frmInfo
         '
         Me.lblInfo.Location = New System.Drawing.Point(12, 12)
         Me.lblInfo.Name = "lblInfo"
-        Me.lblInfo.Size = New System.Drawing.Size(360, 140)
+        Me.lblInfo.Size = New System.Drawing.Size(360, 180)
         Me.lblInfo.TabIndex = 0
         Me.lblInfo.Text = "Ergo Clock sits in the notification area and notes when you use the keyboard or mouse. " & _
             "After every interval of work on a weekday (20 minutes unless you change it in Settings) it shows a short exercise " & _
@@ -42,7 +42,7 @@ Partial Class frmInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(384, 164)
+        Me.ClientSize = New System.Drawing.Size(384, 204)
         Me.Controls.Add(Me.lblInfo)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False

@@ -9,6 +9,7 @@ Public Class MainTests
         My.Forms.frmMain.Show()
         Application.DoEvents()
         Assert.True(My.Forms.TC.Visible)
+        Assert.False(My.Forms.frmStats.Visible)
 
         My.Forms.TC.Dispose()
         My.Forms.frmMain.Dispose()
