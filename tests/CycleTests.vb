@@ -1,8 +1,23 @@
 ''' <summary>
-''' The main timer's tick: the pop-up on activity on a weekday, a restart otherwise.
+''' Activity as Hook notes it, and the main timer's tick: the pop-up on activity on a weekday, a
+''' restart otherwise.
 ''' </summary>
 Public Class CycleTests
     Inherits DataFolderTest
+
+    <Fact>
+    Public Sub PointerMove_IsNotedAsActivity()
+        Hook.HookEvents()
+        ErgoClock.Program.PC_Event = TimeSpan.Zero
+
+        Cursor.Position = New Drawing.Point(Cursor.Position.X Mod 100 + 10, 50)
+        Dim start As Date = Now
+        Do While ErgoClock.Program.PC_Event = TimeSpan.Zero And (Now - start).TotalSeconds < 5
+            Application.DoEvents()
+        Loop
+
+        Assert.InRange((Now.TimeOfDay - ErgoClock.Program.PC_Event).TotalSeconds, 0, 5)
+    End Sub
 
     <Fact>
     Public Sub Tick_AfterActivity_OpensPopUpOnWeekdays()
