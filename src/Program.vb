@@ -15,7 +15,7 @@ Namespace ErgoClock
         Public PC_Event As TimeSpan
 
         Public Sub Main()
-            ' On the first start the shipped data is copied beside the user's documents.
+            ' On the first start the shipped data is copied into MyDocs.
             If Not Directory.Exists(MyDocs) Then
                 My.Computer.FileSystem.CopyDirectory(Application.StartupPath & "\Resources", MyDocs & "\Resources")
                 File.Copy(Application.StartupPath & "\errorLog.log", MyDocs & "\errorLog.log")
