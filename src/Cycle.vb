@@ -32,6 +32,7 @@ Public Class Cycle
             temptimer.Enabled = True
             LogError.logError("Main timer started")
         Catch ex As Exception
+            If Not Fs Is Nothing Then Fs.Close()
             LogError.logError(ex.Message)
             MsgBox(ex.Message)
         End Try
@@ -46,14 +47,14 @@ Public Class Cycle
             temptimer.Enabled = False
             ' Int truncates the idle minutes, so with Inactive at 5 an idle time of 4.9 minutes
             ' still counts as active. Saturday and Sunday never show the pop-up.
-            If Int((Now.TimeOfDay - ErgoClock.Program.PC_Event).TotalMinutes) < SettingsList.Inactive And Now.DayOfWeek <> DayOfWeek.Sunday And Now.DayOfWeek <> DayOfWeek.Saturday Then
+            If Int((Now - ErgoClock.Program.PC_Event).TotalMinutes) < SettingsList.Inactive And Now.DayOfWeek <> DayOfWeek.Sunday And Now.DayOfWeek <> DayOfWeek.Saturday Then
                 'Checks if user is active
                 LogError.logError("Pop up Exercise")
                 'If user active call pop up form
                 FrmPop.Show(frmMain)
             Else
                 'If user not active restart timer and wait for next interval
-                LogError.logError("Conditions not met - " & (Now.TimeOfDay - ErgoClock.Program.PC_Event).TotalMinutes & " - " & Now.DayOfWeek)
+                LogError.logError("Conditions not met - " & (Now - ErgoClock.Program.PC_Event).TotalMinutes & " - " & Now.DayOfWeek)
                 startTimer()
             End If
         Catch ex As Exception

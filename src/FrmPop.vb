@@ -27,7 +27,7 @@ Public Class FrmPop
 
     ''' <summary>
     ''' Runs on every activation, so the countdown restarts at 5 and a new timer is created each
-    ''' time the form gains focus.
+    ''' time the form gains focus. The timer before it is stopped, so only one counts down.
     ''' </summary>
     Private Sub FrmPop_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
         Try
@@ -35,6 +35,7 @@ Public Class FrmPop
             ' The leading spaces match the designer text, so the number sits where the designer
             ' placed it on the button.
             Button2.Text = "              (" & count & ")"
+            If Not temptimer Is Nothing Then temptimer.Stop()
             temptimer = New Timer
             temptimer.Interval = 1000
             AddHandler temptimer.Tick, AddressOf tempTimer_Tick
@@ -108,22 +109,22 @@ Public Class FrmPop
                     ' Reopening with Truncate empties the file in place. This needs write access
                     ' and an existing file.
                     Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesDone" & loopTemp & ".xml", FileMode.Truncate, FileAccess.Write)
-                    Fs.Close()
                 End If
+                Fs.Close()
 
                 Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesPresented" & loopTemp & ".xml", FileMode.Open, FileAccess.Read)
                 If Fs.Length <> 0 Then
                     XSPresExercise = New XmlSerializer(GetType(PresentedExercises))
                     PresList = CType(XSPresExercise.Deserialize(Fs), PresentedExercises)
-                    ' A later weekday's presented file is emptied only when its last entry carries
-                    ' today's date.
-                    If PresList.PresID(PresList.PresID.Length - 1).PresDate = Now.ToShortDateString Then
+                    ' A later weekday's presented file is emptied when its last entry is not dated
+                    ' today, as it then holds an earlier week.
+                    If PresList.PresID(PresList.PresID.Length - 1).PresDate <> Now.ToShortDateString Then
                         Fs.Close()
                         Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesPresented" & loopTemp & ".xml", FileMode.Truncate, FileAccess.Write)
 
                     End If
-                    Fs.Close()
                 End If
+                Fs.Close()
                 loopTemp = loopTemp + 1
             Loop
 
@@ -148,7 +149,8 @@ Public Class FrmPop
                     Loop
                     aux = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
                 Else
-                    aux = Resources.GetEmbeddedImage(ExList.Exercises(0).Synopsis_ImageName)
+                    randNr = 0
+                    aux = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
                 End If
             Else
                 aux = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)

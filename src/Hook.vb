@@ -11,7 +11,7 @@ Public Class Hook
         'They call a method
     End Sub
     Public Shared Sub HookManager_Event(ByVal sender As Object, ByVal e As EventArgs)    'Called on every mouse and keyboar event
-        ' Only the time of day is kept, with no date. Cycle subtracts it from Now.TimeOfDay.
-        ErgoClock.Program.PC_Event = Now.TimeOfDay    'Set the TimeSpan to the most recent action time
+        ' The date is kept with the time, so Cycle's Now - PC_Event holds across midnight.
+        ErgoClock.Program.PC_Event = Now    'Set the Date to the most recent action time
     End Sub
 End Class

@@ -10,9 +10,9 @@ Namespace ErgoClock
         ''' </summary>
         Public MyDocs As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\ErgoClock"
         ''' <summary>
-        ''' Time of day of the last keyboard or mouse activity. Hook sets it and Cycle reads it.
+        ''' Date and time of the last keyboard or mouse activity. Hook sets it and Cycle reads it.
         ''' </summary>
-        Public PC_Event As TimeSpan
+        Public PC_Event As Date
 
         Public Sub Main()
             ' On the first start the shipped data is copied into MyDocs.

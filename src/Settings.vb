@@ -27,6 +27,7 @@ Public Class Settings
         'full constructor
         Me.WorkFrom = WorkFrom
         Me.WorkTo = WorkTo
+        Me.Email = Email
         Me.Interval = Interval
         Me.Inactive = Inactive
         Me.TC = TC

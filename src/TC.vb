@@ -28,6 +28,7 @@ Public Class TC
             My.Forms.frmStats.Show(My.Forms.frmMain)
             Me.Close()
         Catch ex As Exception
+            If Not Fs Is Nothing Then Fs.Close()
             LogError.logError(ex.Message)
             MsgBox(ex.Message)
         End Try

@@ -10,9 +10,11 @@ Public Class frmMain
             XSSettings = New XmlSerializer(GetType(Settings))
             Fs = New FileStream(Global.ErgoClock.ErgoClock.Program.MyDocs + "\Resources\Settings.xml", FileMode.Open, FileAccess.Read)
 
-            ' Deserializes only when the file has content.
+            ' Deserializes only when the file has content. An empty file gives the defaults, TC False.
             If Fs.Length <> 0 Then
                 SettingsList = CType(XSSettings.Deserialize(Fs), Settings)
+            Else
+                SettingsList = New Settings
             End If
             Fs.Close()
 
@@ -28,6 +30,7 @@ Public Class frmMain
             End If
 
         Catch ex As Exception
+            If Not Fs Is Nothing Then Fs.Close()
             LogError.logError(ex.Message)
             MsgBox(ex.Message)
         End Try

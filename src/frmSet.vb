@@ -23,6 +23,7 @@ Public Class frmSet
             txtLastName.Text = SettingsList.LastName
             txtEmail.Text = SettingsList.Email
         Catch ex As Exception
+            If Not Fs Is Nothing Then Fs.Close()
             LogError.logError(ex.Message)
             MsgBox(ex.Message)
         End Try

@@ -8,21 +8,21 @@ Public Class CycleTests
     <Fact>
     Public Sub PointerMove_IsNotedAsActivity()
         Hook.HookEvents()
-        ErgoClock.Program.PC_Event = TimeSpan.Zero
+        ErgoClock.Program.PC_Event = Date.MinValue
 
         Cursor.Position = New Drawing.Point(Cursor.Position.X Mod 100 + 10, 50)
         Dim start As Date = Now
-        Do While ErgoClock.Program.PC_Event = TimeSpan.Zero And (Now - start).TotalSeconds < 5
+        Do While ErgoClock.Program.PC_Event = Date.MinValue And (Now - start).TotalSeconds < 5
             Application.DoEvents()
         Loop
 
-        Assert.InRange((Now.TimeOfDay - ErgoClock.Program.PC_Event).TotalSeconds, 0, 5)
+        Assert.InRange((Now - ErgoClock.Program.PC_Event).TotalSeconds, 0, 5)
     End Sub
 
     <Fact>
     Public Sub Tick_AfterActivity_OpensPopUpOnWeekdays()
         Cycle.startTimer()
-        ErgoClock.Program.PC_Event = Now.TimeOfDay
+        ErgoClock.Program.PC_Event = Now
 
         Cycle.tempTimer_Tick(Nothing, EventArgs.Empty)
 
@@ -40,12 +40,21 @@ Public Class CycleTests
     Public Sub Tick_WhenIdle_RestartsTheTimer()
         Setting("Inactive", "0")
         Cycle.startTimer()
-        ErgoClock.Program.PC_Event = Now.TimeOfDay
+        ErgoClock.Program.PC_Event = Now
 
         Cycle.tempTimer_Tick(Nothing, EventArgs.Empty)
 
         Assert.False(My.Forms.FrmPop.Visible)
         Assert.Contains("Conditions not met", Log())
         Assert.True(Cycle.temptimer.Enabled)
+
+        ' Last active yesterday at a later time of day than now: idle for almost a day.
+        Setting("Inactive", "5")
+        Cycle.startTimer()
+        ErgoClock.Program.PC_Event = Now.AddDays(-1).AddMinutes(1)
+
+        Cycle.tempTimer_Tick(Nothing, EventArgs.Empty)
+
+        Assert.False(My.Forms.FrmPop.Visible)
     End Sub
 End Class

@@ -18,6 +18,14 @@ Public Class MainTests
         Application.DoEvents()
         Assert.True(My.Forms.frmStats.Visible)
         Assert.False(My.Forms.TC.Visible)
+
+        ' An empty settings file counts as not agreed.
+        My.Forms.frmStats.Dispose()
+        My.Forms.frmMain.Dispose()
+        File.WriteAllText(DataFile("Settings.xml"), "")
+        My.Forms.frmMain.Show()
+        Application.DoEvents()
+        Assert.True(My.Forms.TC.Visible)
     End Sub
 
     <Fact>

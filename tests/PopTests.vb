@@ -23,6 +23,16 @@ Public Class PopTests
         Assert.Equal(4, FrmPop.count)
         Assert.Contains("(4)", pop.Button2.Text)
         Assert.Empty(Records("ExercisesDone6.xml"))
+
+        ' Focus leaves and comes back: the countdown restarts, and only one timer counts down.
+        My.Forms.frmInfo.Show()
+        Activate(My.Forms.frmInfo)
+        Activate(pop)
+        Dim start As Date = Now
+        Do While (Now - start).TotalSeconds < 1.5
+            Application.DoEvents()
+        Loop
+        Assert.Equal(4, FrmPop.count)
     End Sub
 
     <Fact>
