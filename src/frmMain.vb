@@ -8,7 +8,7 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             XSSettings = New XmlSerializer(GetType(Settings))
-            Fs = New FileStream(Global.ErgoClock.ErgoClock.Program.MyDocs + "\Resources\Settings.xml", FileMode.Open, FileAccess.Read)
+            Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\Settings.xml", FileMode.Open, FileAccess.Read)
 
             ' Deserializes only when the file has content. An empty file gives the defaults, TC False.
             If Fs.Length <> 0 Then
