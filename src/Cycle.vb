@@ -4,7 +4,7 @@ Imports System.Xml.Serialization
 Imports System.IO
 Public Class Cycle
     Public Shared count As Integer
-    Public Shared temptimer As System.Windows.Forms.Timer
+    Public Shared mainTimer As System.Windows.Forms.Timer
     Public Shared XSSettings As XmlSerializer
     Public Shared Fs As FileStream
     Public Shared SettingsList As Settings
@@ -24,12 +24,12 @@ Public Class Cycle
             Fs.Close()
 
             count = 0
-            temptimer = New System.Windows.Forms.Timer
+            mainTimer = New System.Windows.Forms.Timer
             ' Interval is in minutes: 20 gives 1,200,000 ms. A value below 1 makes the Interval
             ' setter throw, which the Catch logs.
-            temptimer.Interval = SettingsList.Interval * 60000  'Inteval as set by User then multiplied by 60000 to get milisecound
-            AddHandler temptimer.Tick, AddressOf tempTimer_Tick   'Adds function to run on every interval
-            temptimer.Enabled = True
+            mainTimer.Interval = SettingsList.Interval * 60000  'Inteval as set by User then multiplied by 60000 to get milisecound
+            AddHandler mainTimer.Tick, AddressOf mainTimer_Tick   'Adds function to run on every interval
+            mainTimer.Enabled = True
             LogError.logError("Main timer started")
         Catch ex As Exception
             If Not Fs Is Nothing Then Fs.Close()
@@ -38,13 +38,13 @@ Public Class Cycle
         End Try
     End Sub
 
-    Public Shared Sub tempTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)   'Main event function
+    Public Shared Sub mainTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs)   'Main event function
         Try
             LogError.logError("Main timer stoped")
             ' The timer is stopped before the check so no further tick fires while the pop-up is
             ' open. The Else path starts a fresh timer through startTimer.
-            temptimer.Stop()                                            'Stop the main timer
-            temptimer.Enabled = False
+            mainTimer.Stop()                                            'Stop the main timer
+            mainTimer.Enabled = False
             ' Int truncates the idle minutes, so with Inactive at 5 an idle time of 4.9 minutes
             ' still counts as active. Saturday and Sunday never show the pop-up.
             If Int((Now - ErgoClock.Program.PC_Event).TotalMinutes) < SettingsList.Inactive And Now.DayOfWeek <> DayOfWeek.Sunday And Now.DayOfWeek <> DayOfWeek.Saturday Then

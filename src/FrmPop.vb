@@ -17,7 +17,7 @@ Public Class FrmPop
     Dim XSPresExercise As XmlSerializer
     Dim XSmultiExercises As XmlSerializer
     Dim randNr As Integer
-    Dim temptimer As Timer
+    Dim countdownTimer As Timer
     ''' <summary>
     ''' Seconds left before the done button unlocks. Each tick lowers it by one, and zero enables
     ''' the button.
@@ -35,11 +35,11 @@ Public Class FrmPop
             ' The leading spaces match the designer text, so the number sits where the designer
             ' placed it on the button.
             Button2.Text = "              (" & count & ")"
-            If Not temptimer Is Nothing Then temptimer.Stop()
-            temptimer = New Timer
-            temptimer.Interval = 1000
-            AddHandler temptimer.Tick, AddressOf tempTimer_Tick
-            temptimer.Enabled = True
+            If Not countdownTimer Is Nothing Then countdownTimer.Stop()
+            countdownTimer = New Timer
+            countdownTimer.Interval = 1000
+            AddHandler countdownTimer.Tick, AddressOf countdownTimer_Tick
+            countdownTimer.Enabled = True
             LogError.logError("Secondary timer started")
         Catch ex As Exception
             LogError.logError(ex.Message)
@@ -47,7 +47,7 @@ Public Class FrmPop
         End Try
     End Sub
 
-    Public Sub tempTimer_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub countdownTimer_Tick(ByVal sender As Object, ByVal e As EventArgs)
         Try
             count = count - 1
             Button2.Text = "              (" & count & ")"
@@ -56,7 +56,7 @@ Public Class FrmPop
             ' zero.
             If count <= 0 Then
                 LogError.logError("Secondary timer stoped")
-                temptimer.Stop()
+                countdownTimer.Stop()
                 Button2.Image = My.Resources.button_done_out
                 Button2.Text = ""
                 Button2.Enabled = True
@@ -231,12 +231,12 @@ Public Class FrmPop
 
             ' A running main timer is stopped first, so startTimer always begins a full break
             ' period.
-            If Cycle.temptimer.Enabled = False Then
+            If Cycle.mainTimer.Enabled = False Then
                 Cycle.startTimer()
             Else
                 LogError.logError("Main timer stoped")
-                Cycle.temptimer.Stop()
-                Cycle.temptimer.Enabled = False
+                Cycle.mainTimer.Stop()
+                Cycle.mainTimer.Enabled = False
                 Cycle.startTimer()
             End If
 
@@ -282,12 +282,12 @@ Public Class FrmPop
                 Fs.Close()
             End If
 
-            If Cycle.temptimer.Enabled = False Then
+            If Cycle.mainTimer.Enabled = False Then
                 Cycle.startTimer()
             Else
                 LogError.logError("Main timer stoped")
-                Cycle.temptimer.Stop()
-                Cycle.temptimer.Enabled = False
+                Cycle.mainTimer.Stop()
+                Cycle.mainTimer.Enabled = False
                 Cycle.startTimer()
             End If
             Me.Close()
@@ -364,10 +364,10 @@ Public Class FrmPop
             frmEx.DetExImg.Image = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Full_ImageName)
 
             ' The main timer is stopped here and not restarted by this method.
-            If Cycle.temptimer.Enabled = True Then
+            If Cycle.mainTimer.Enabled = True Then
                 LogError.logError("Main timer stoped")
-                Cycle.temptimer.Stop()
-                Cycle.temptimer.Enabled = False
+                Cycle.mainTimer.Stop()
+                Cycle.mainTimer.Enabled = False
             End If
             ' Closes the other windows so that only the exercise view, owned by frmMain, stays
             ' open.

@@ -24,7 +24,7 @@ Public Class CycleTests
         Cycle.startTimer()
         ErgoClock.Program.PC_Event = Now
 
-        Cycle.tempTimer_Tick(Nothing, EventArgs.Empty)
+        Cycle.mainTimer_Tick(Nothing, EventArgs.Empty)
 
         If Today = DayOfWeek.Saturday Or Today = DayOfWeek.Sunday Then
             Assert.False(My.Forms.FrmPop.Visible)
@@ -32,7 +32,7 @@ Public Class CycleTests
         Else
             Assert.True(My.Forms.FrmPop.Visible)
             Assert.Contains("Pop up Exercise", Log())
-            Assert.False(Cycle.temptimer.Enabled)
+            Assert.False(Cycle.mainTimer.Enabled)
         End If
     End Sub
 
@@ -42,18 +42,18 @@ Public Class CycleTests
         Cycle.startTimer()
         ErgoClock.Program.PC_Event = Now
 
-        Cycle.tempTimer_Tick(Nothing, EventArgs.Empty)
+        Cycle.mainTimer_Tick(Nothing, EventArgs.Empty)
 
         Assert.False(My.Forms.FrmPop.Visible)
         Assert.Contains("Conditions not met", Log())
-        Assert.True(Cycle.temptimer.Enabled)
+        Assert.True(Cycle.mainTimer.Enabled)
 
         ' Last active yesterday at a later time of day than now: idle for almost a day.
         Setting("Inactive", "5")
         Cycle.startTimer()
         ErgoClock.Program.PC_Event = Now.AddDays(-1).AddMinutes(1)
 
-        Cycle.tempTimer_Tick(Nothing, EventArgs.Empty)
+        Cycle.mainTimer_Tick(Nothing, EventArgs.Empty)
 
         Assert.False(My.Forms.FrmPop.Visible)
     End Sub

@@ -76,6 +76,6 @@ Public MustInherit Class DataFolderTest
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             open.Dispose()
         Next
-        If Cycle.temptimer IsNot Nothing Then Cycle.temptimer.Stop()
+        If Cycle.mainTimer IsNot Nothing Then Cycle.mainTimer.Stop()
     End Sub
 End Class

@@ -18,7 +18,7 @@ Public Class PopTests
         Assert.Equal(5, FrmPop.count)
         Assert.Contains("(5)", pop.Button2.Text)
 
-        pop.tempTimer_Tick(Nothing, EventArgs.Empty)
+        pop.countdownTimer_Tick(Nothing, EventArgs.Empty)
 
         Assert.Equal(4, FrmPop.count)
         Assert.Contains("(4)", pop.Button2.Text)
@@ -43,7 +43,7 @@ Public Class PopTests
         Assert.Single(presented)
         Assert.Equal(presented, Records("ExercisesDone" & Today & ".xml"))
         Assert.False(My.Forms.FrmPop.Visible)
-        Assert.True(Cycle.temptimer.Enabled)
+        Assert.True(Cycle.mainTimer.Enabled)
     End Sub
 
     <Fact>
@@ -52,7 +52,7 @@ Public Class PopTests
 
         Assert.Single(Records("ExercisesPresented" & Today & ".xml"))
         Assert.Empty(Records("ExercisesDone" & Today & ".xml"))
-        Assert.True(Cycle.temptimer.Enabled)
+        Assert.True(Cycle.mainTimer.Enabled)
     End Sub
 
     <Fact>
@@ -69,12 +69,12 @@ Public Class PopTests
         Assert.NotNull(My.Forms.frmEx.DetExImg.Image)
         Assert.False(My.Forms.frmInfo.Visible)
         Assert.False(My.Forms.frmStats.Visible)
-        Assert.False(Cycle.temptimer.Enabled)
+        Assert.False(Cycle.mainTimer.Enabled)
 
         My.Forms.frmEx.Close()
         Application.DoEvents()
 
-        Assert.True(Cycle.temptimer.Enabled)
+        Assert.True(Cycle.mainTimer.Enabled)
         Assert.EndsWith("Main timer started", Log().TrimEnd())
     End Sub
 

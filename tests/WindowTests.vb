@@ -36,7 +36,7 @@ Public Class WindowTests
         Assert.Equal("user@example.org", stored.Email)
         Assert.True(stored.TC)
         Cycle.startTimer()
-        Assert.Equal(3 * 60000, Cycle.temptimer.Interval)
+        Assert.Equal(3 * 60000, Cycle.mainTimer.Interval)
     End Sub
 
     <Fact>
