@@ -85,13 +85,10 @@ Public Class FrmPop
             ' would throw.
             If Fs.Length <> 0 Then
                 CompList = CType(XSCompleteExercise.Deserialize(Fs), CompleteExercise)
-                Dim t As Integer = CInt(Now.DayOfWeek)
                 ' Keeps the list only if its last entry is dated today. Otherwise the file holds
                 ' the same weekday from an earlier week, so it starts fresh. Dates are compared as
                 ' short-date strings in the current culture.
-                If CompList.CompID(CompList.CompID.Length - 1).PresDate = Now.ToShortDateString Then
-                    t = t + 1
-                Else
+                If CompList.CompID(CompList.CompID.Length - 1).PresDate <> Now.ToShortDateString Then
                     CompList = New CompleteExercise
                 End If
             Else
@@ -99,20 +96,20 @@ Public Class FrmPop
             End If
             Fs.Close()
 
-            ' Walks the weekdays after today up to 6. The loop does not run on Saturday.
-            Dim loopTemp As Integer = CInt(Now.DayOfWeek + 1)
-            Do Until loopTemp > 6
+            ' Walks the weekdays after today up to Saturday. The loop does not run on Saturday.
+            Dim laterDay As Integer = Now.DayOfWeek + 1
+            Do Until laterDay > DayOfWeek.Saturday
 
-                Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesDone" & loopTemp & ".xml", FileMode.Open, FileAccess.Read)
+                Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesDone" & laterDay & ".xml", FileMode.Open, FileAccess.Read)
                 If Fs.Length <> 0 Then
                     Fs.Close()
                     ' Reopening with Truncate empties the file in place. This needs write access
                     ' and an existing file.
-                    Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesDone" & loopTemp & ".xml", FileMode.Truncate, FileAccess.Write)
+                    Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesDone" & laterDay & ".xml", FileMode.Truncate, FileAccess.Write)
                 End If
                 Fs.Close()
 
-                Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesPresented" & loopTemp & ".xml", FileMode.Open, FileAccess.Read)
+                Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesPresented" & laterDay & ".xml", FileMode.Open, FileAccess.Read)
                 If Fs.Length <> 0 Then
                     XSPresExercise = New XmlSerializer(GetType(PresentedExercises))
                     PresList = CType(XSPresExercise.Deserialize(Fs), PresentedExercises)
@@ -120,25 +117,25 @@ Public Class FrmPop
                     ' today, as it then holds an earlier week.
                     If PresList.PresID(PresList.PresID.Length - 1).PresDate <> Now.ToShortDateString Then
                         Fs.Close()
-                        Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesPresented" & loopTemp & ".xml", FileMode.Truncate, FileAccess.Write)
+                        Fs = New FileStream(ErgoClock.Program.MyDocs & "\Resources\ExercisesPresented" & laterDay & ".xml", FileMode.Truncate, FileAccess.Write)
 
                     End If
                 End If
                 Fs.Close()
-                loopTemp = loopTemp + 1
+                laterDay = laterDay + 1
             Loop
 
             XSmultiExercises = New XmlSerializer(GetType(multiExercises))
             ExList = CType(XSmultiExercises.Deserialize(Resources.GetEmbeddedFile("Exercises.xml")), multiExercises)
 
-            Dim aux As Image
+            Dim synopsis As Image
             ' Rnd() is in [0, 1), so randNr falls in 0 to Length - 1. For example, 12 exercises
             ' and Rnd 0.95 give Int(11.4) = 11.
             randNr = CInt(Int(Rnd() * ExList.Exercises.Length))
 
             ' A Nothing CompID means nothing has been completed today, so any exercise may be
             ' shown.
-            If Me.CompList.CompID Is Nothing = False Then
+            If Not Me.CompList.CompID Is Nothing Then
                 ' The retry loop below only ends while at least one exercise is not in the
                 ' completed list. When every exercise is done, the first exercise's image is shown
                 ' instead.
@@ -147,17 +144,17 @@ Public Class FrmPop
                     Do While Me.CompList.IDinArray(randNr) <> -1
                         randNr = CInt(Int(Rnd() * ExList.Exercises.Length))
                     Loop
-                    aux = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
+                    synopsis = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
                 Else
                     randNr = 0
-                    aux = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
+                    synopsis = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
                 End If
             Else
-                aux = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
+                synopsis = Resources.GetEmbeddedImage(ExList.Exercises(randNr).Synopsis_ImageName)
             End If
 
             ' If no image is found, the picture box keeps its current image.
-            If Not aux Is Nothing Then Me.ExBox.Image = aux
+            If Not synopsis Is Nothing Then Me.ExBox.Image = synopsis
             Me.Refresh()
         Catch ex As Exception
             LogError.logError(ex.Message)
