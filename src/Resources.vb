@@ -10,8 +10,7 @@ Public Class Resources
             Dim stream As Stream = resourceAsm.GetManifestResourceStream("ErgoClock" + "." + Image)
             ' An unknown name gives Nothing from GetManifestResourceStream, so this constructor
             ' throws and the caller gets Nothing.
-            Dim bmp As Bitmap = New Bitmap(stream)
-            Return bmp
+            Return New Bitmap(stream)
         Catch ex As Exception
             LogError.logError(ex.Message)
             MsgBox(ex.Message)
@@ -21,10 +20,9 @@ Public Class Resources
     Public Shared Function GetEmbeddedFile(ByVal Filename As String) As Stream
         Try
             Dim resourceAsm As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-            Dim stream As Stream = resourceAsm.GetManifestResourceStream("ErgoClock" + "." + Filename)
             ' Here an unknown name is not caught: Nothing comes back with no log entry. The caller
             ' owns the stream.
-            Return stream
+            Return resourceAsm.GetManifestResourceStream("ErgoClock" + "." + Filename)
         Catch ex As Exception
             LogError.logError(ex.Message)
             MsgBox(ex.Message)
