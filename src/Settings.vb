@@ -21,7 +21,6 @@ Public Class Settings
         Me.FirstName = FirstName
         Me.LastName = LastName
         Me.Email = Email
-        Me.TC = TC
     End Sub
     Public Sub New(ByVal WorkFrom As String, ByVal WorkTo As String, ByVal Email As String, ByVal Interval As Integer, ByVal Inactive As Integer, ByVal TC As Boolean)
         'full constructor
